@@ -31,6 +31,9 @@ Public Class Form1
     ' If the settings file has no Version key, the title stays this string, which never equals
     ' LatestVer, so the old file is renamed and a new one is written.
     Me.Text = "Tim_1010p" '最新バージョン記録
+    ' The designer leaves Timer2 enabled, so it is switched off here. The countdown runs only
+    ' after Start is pressed.
+    Timer2.Enabled = False
 
     Call LOAD_ini_Form1()
     Try
@@ -143,9 +146,6 @@ Public Class Form1
     'これをしないと上にあるラベルを初期クリア出来ズ　初期クリア
     TimeLabel2.Text = "03:00"
     Timer2.Interval = 1000
-    ' The designer leaves Timer2 enabled, so it is switched off here. The countdown runs only
-    ' after Start is pressed.
-    Timer2.Enabled = False
   End Sub
 
   '初期化用の「ini」ファイル読み込み
@@ -250,6 +250,7 @@ Public Class Form1
       ' the current control values; any other error ends loading with no message.
       If Err.Number = 53 Then
         MsgBox(" Tim_1010p.ini の設定ファイルが確認できません。 " & vbCrLf & "　Tim_1010p.ini ファイルを新規で作成します。　")
+        Me.Text = LatestVer
         Call SAVE_ini_Form1()
       End If
     Finally
