@@ -254,6 +254,7 @@ Public Class Form1
         Call SAVE_ini_Form1()
       End If
     Finally
+      If file IsNot Nothing Then file.Close()
     End Try
   End Sub
 
@@ -309,6 +310,7 @@ Public Class Form1
       writer.WriteLine("[EOF]")
       writer.Close()
     Catch ex As Exception
+      MsgBox(" Tim_1010p.ini に設定を保存できません。 " & vbCrLf & ex.Message)
     Finally
     End Try
   End Sub
@@ -318,20 +320,21 @@ Public Class Form1
     Try
 
 
-      TimY = DateTime.Now.ToString(String.Format("yyyy")) '2014
-      TimM = DateTime.Now.ToString(String.Format("MM")) '01
-      TimD = DateTime.Now.ToString(String.Format("dd")) '11
-      TimH = DateTime.Now.ToString(String.Format("HH")) '11
-      TimMm = DateTime.Now.ToString(String.Format("mm")) '11
-      TimS = DateTime.Now.ToString(String.Format("ss")) '11
-      TimFFFF = DateTime.Now.ToString(String.Format("ff")) '11
+      Dim TimNow As DateTime = DateTime.Now
+      TimY = TimNow.ToString(String.Format("yyyy")) '2014
+      TimM = TimNow.ToString(String.Format("MM")) '01
+      TimD = TimNow.ToString(String.Format("dd")) '11
+      TimH = TimNow.ToString(String.Format("HH")) '11
+      TimMm = TimNow.ToString(String.Format("mm")) '11
+      TimS = TimNow.ToString(String.Format("ss")) '11
+      TimFFFF = TimNow.ToString(String.Format("ff")) '11
 
       Dim ci As System.Globalization.CultureInfo
       ci = New System.Globalization.CultureInfo("ja-JP")
       ' Only the weekday name comes from this culture, for example 金曜日. Year, month and day come
-      ' from the separate calls above.
+      ' from the calls above, all on the same reading of the clock.
       ci.DateTimeFormat.Calendar = New System.Globalization.JapaneseCalendar
-      TimDDDD = DateTime.Now.ToString("dddd", ci)
+      TimDDDD = TimNow.ToString("dddd", ci)
 
       Label1.Text = TimY & "/" & TimM & "/" & TimD & "  " & TimDDDD
       Label2.Text = TimH & ":" & TimMm & ":" & TimS
@@ -456,6 +459,7 @@ Public Class Form1
       Tim1_TextBox6.Text = "True"
     Else : Tim1_TextBox6.Text = "False"
     End If
+    solidbrsh.Dispose()
 
     Catch ex As Exception
     Finally
@@ -573,6 +577,7 @@ Public Class Form1
           Tim2_TextBox6.Text = "True"
         Else : Tim2_TextBox6.Text = "False"
         End If
+        solidbrsh.Dispose()
 
       Catch ex As Exception
       Finally
