@@ -321,13 +321,13 @@ Public Class Form1
 
 
       Dim TimNow As DateTime = DateTime.Now
-      TimY = TimNow.ToString(String.Format("yyyy")) '2014
-      TimM = TimNow.ToString(String.Format("MM")) '01
-      TimD = TimNow.ToString(String.Format("dd")) '11
-      TimH = TimNow.ToString(String.Format("HH")) '11
-      TimMm = TimNow.ToString(String.Format("mm")) '11
-      TimS = TimNow.ToString(String.Format("ss")) '11
-      TimFFFF = TimNow.ToString(String.Format("ff")) '11
+      TimY = TimNow.ToString("yyyy") '2014
+      TimM = TimNow.ToString("MM") '01
+      TimD = TimNow.ToString("dd") '11
+      TimH = TimNow.ToString("HH") '11
+      TimMm = TimNow.ToString("mm") '11
+      TimS = TimNow.ToString("ss") '11
+      TimFFFF = TimNow.ToString("ff") '11
 
       Dim ci As System.Globalization.CultureInfo
       ci = New System.Globalization.CultureInfo("ja-JP")
