@@ -152,72 +152,72 @@ Public Class Form1
   Private Sub LOAD_ini_Form1()
     Dim sf As String = "Tim_1010p_VerXXxx.ini"
     Dim file As StreamReader = Nothing
-    Dim Ab As String
-    Dim Sworry(256) As String
-    Dim Sworrytab As String = "="
+    Dim IniLine As String
+    Dim KeyValue(256) As String
+    Dim KeyValueSeparator As String = "="
 
     Try
       Dim LOAD_PathINI = Application.StartupPath & "\Tim_1010p.ini"
       file = New StreamReader(LOAD_PathINI)
       Do While file.Peek() > -1
-        Ab = file.ReadLine()
+        IniLine = file.ReadLine()
         ' Only the first character is checked, so section lines such as "[Tim1" without a closing
         ' bracket are skipped like any other header.
-        If Mid(Ab, 1, 1) <> "[" Then
+        If Mid(IniLine, 1, 1) <> "[" Then
           ' Split on "=" and then join pieces 2 onward back onto piece 1, so a value that itself
           ' contains "=" is kept whole. A line with no "=", including a blank line, has no piece
           ' 1. That throws, ends the read, and leaves the remaining keys at their current values.
-          Sworry = Ab.Split(CChar(Sworrytab))
-          For GH = 2 To Sworry.Length - 1
-            Sworry(1) = Sworry(1) & Sworrytab & Sworry(GH)
+          KeyValue = IniLine.Split(CChar(KeyValueSeparator))
+          For i = 2 To KeyValue.Length - 1
+            KeyValue(1) = KeyValue(1) & KeyValueSeparator & KeyValue(i)
           Next
-          Select Case Sworry(0)
+          Select Case KeyValue(0)
             Case "Version"
-              Me.Text = Sworry(1)
+              Me.Text = KeyValue(1)
             Case "Form1_Left"
-              Me.Left = CInt(Sworry(1))
+              Me.Left = CInt(KeyValue(1))
             Case "Form1_Top"
-              Me.Top = CInt(Sworry(1))
+              Me.Top = CInt(KeyValue(1))
 
             Case "Tim1_T1"
-              Tim1_TextBox1.Text = Sworry(1)
+              Tim1_TextBox1.Text = KeyValue(1)
             Case "Tim1_T2"
-              Tim1_TextBox2.Text = Sworry(1)
+              Tim1_TextBox2.Text = KeyValue(1)
             Case "Tim1_T3"
-              Tim1_TextBox3.Text = Sworry(1)
+              Tim1_TextBox3.Text = KeyValue(1)
             Case "Tim1_T4"
-              Tim1_TextBox4.Text = Sworry(1)
+              Tim1_TextBox4.Text = KeyValue(1)
             Case "Tim1_T5"
-              Tim1_TextBox5.Text = Sworry(1)
+              Tim1_TextBox5.Text = KeyValue(1)
             Case "Tim1_T6"
-              Tim1_TextBox6.Text = Sworry(1)
+              Tim1_TextBox6.Text = KeyValue(1)
             Case "Tim1_T7"
-              Tim1_TextBox7.Text = Sworry(1)
+              Tim1_TextBox7.Text = KeyValue(1)
             Case "Tim1_T10"
-              Tim1_TextBox10.Text = Sworry(1)
+              Tim1_TextBox10.Text = KeyValue(1)
 
             Case "Tim2_T1"
-              Tim2_TextBox1.Text = Sworry(1)
+              Tim2_TextBox1.Text = KeyValue(1)
             Case "Tim2_T2"
-              Tim2_TextBox2.Text = Sworry(1)
+              Tim2_TextBox2.Text = KeyValue(1)
             Case "Tim2_T3"
-              Tim2_TextBox3.Text = Sworry(1)
+              Tim2_TextBox3.Text = KeyValue(1)
             Case "Tim2_T4"
-              Tim2_TextBox4.Text = Sworry(1)
+              Tim2_TextBox4.Text = KeyValue(1)
             Case "Tim2_T5"
-              Tim2_TextBox5.Text = Sworry(1)
+              Tim2_TextBox5.Text = KeyValue(1)
             Case "Tim2_T6"
-              Tim2_TextBox6.Text = Sworry(1)
+              Tim2_TextBox6.Text = KeyValue(1)
             Case "Tim2_T7"
-              Tim2_TextBox7.Text = Sworry(1)
+              Tim2_TextBox7.Text = KeyValue(1)
             Case "Tim2_T10"
-              Tim2_TextBox10.Text = Sworry(1)
+              Tim2_TextBox10.Text = KeyValue(1)
 
             Case "Me_Color"
-              TextBox1.Text = Sworry(1)
+              TextBox1.Text = KeyValue(1)
 
             Case Else
-              Sworry(1) = Sworry(1)
+              KeyValue(1) = KeyValue(1)
           End Select
         End If
       Loop
