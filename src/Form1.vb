@@ -51,12 +51,10 @@ Public Class Form1
 
     '--------フォントのサイズ&色------------------
     Try
-      Dim FFF12 As Integer
-
-      Dim aa12 As String = Tim1_TextBox2.Text '"35"
+      Dim fontsize As Integer
 
       ' CInt rounds, so a saved size of "14.25" gives a 14-point font.
-      FFF12 = CInt(aa12)
+      fontsize = CInt(Tim1_TextBox2.Text)
 
       Dim strColor As String = Tim1_TextBox3.Text ' "255, 255, 192"
       Dim temp As Integer, Red As Integer, Green As Integer, Blue As Integer
@@ -83,16 +81,14 @@ Public Class Form1
       If Tim1_TextBox4.Text = "True" Then fstyle1 = fstyle1 Or Drawing.FontStyle.Bold
       If Tim1_TextBox5.Text = "True" Then fstyle1 = fstyle1 Or Drawing.FontStyle.Italic
       If Tim1_TextBox6.Text = "True" Then fstyle1 = fstyle1 Or Drawing.FontStyle.Underline
-      Me.Label1.Font = New Font(Tim1_TextBox1.Text, FFF12, fstyle1)
+      Me.Label1.Font = New Font(Tim1_TextBox1.Text, fontsize, fstyle1)
     Catch ex As Exception
     End Try
 
     Try
-    Dim FFF12 As Integer
+    Dim fontsize As Integer
 
-    Dim aa12 As String = Tim2_TextBox2.Text '"35"
-
-    FFF12 = CInt(aa12)
+    fontsize = CInt(Tim2_TextBox2.Text)
 
     Dim strColor As String = Tim2_TextBox3.Text ' "255, 255, 192"
     Dim temp As Integer, Red As Integer, Green As Integer, Blue As Integer
@@ -114,7 +110,7 @@ Public Class Form1
     If Tim2_TextBox4.Text = "True" Then fstyle2 = fstyle2 Or Drawing.FontStyle.Bold
     If Tim2_TextBox5.Text = "True" Then fstyle2 = fstyle2 Or Drawing.FontStyle.Italic
     If Tim2_TextBox6.Text = "True" Then fstyle2 = fstyle2 Or Drawing.FontStyle.Underline
-    Me.Label2.Font = New Font(Tim2_TextBox1.Text, FFF12, fstyle2)
+    Me.Label2.Font = New Font(Tim2_TextBox1.Text, fontsize, fstyle2)
       Catch ex As Exception
     End Try
 
